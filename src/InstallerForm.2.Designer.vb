@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class InstallerForm
+Partial Class InstallerForm2
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -15,6 +15,7 @@ Partial Class InstallerForm
     End Sub
 
     'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -304,4 +305,12 @@ Partial Class InstallerForm
     Friend WithEvents LblTitle1 As Label
     Friend WithEvents LblSubtitle2 As Label
     Friend WithEvents LblQuickinstallation As Label
+    Friend WithEvents BtnBrowse As Button
+    Friend WithEvents BtnQuickDesktop As Button
+    Friend WithEvents BtnQuickDocuments As Button
+    Friend WithEvents BtnQuickDownloads As Button
+    Friend WithEvents BtnInstall As Button
+    Friend WithEvents ChkCreateShortcut As CheckBox
+    Friend WithEvents LblStatus As Label
+    Friend WithEvents TxtTargetPath As Label
 End Class

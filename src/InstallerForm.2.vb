@@ -6,7 +6,7 @@ Imports System.Text
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Drawing2D
 
-Public Class InstallerForm
+Public Class InstallerForm2
 
     ' Konfiguration für die Installation
     Private ReadOnly zipUrl As String = "https://downloads.installer-host.example/tool/JaegerTool.zip"

@@ -7,7 +7,8 @@ Imports System.Text
 Public Class InstallerForm
 
     ' Konstanten für das Download-Archiv und die Anwendung
-    Private ReadOnly zipUrl As String = "https://downloads.example/jaegertool/jaegerTool.zip"
+    ' INSTALLER_ZIP_URL ersetzt, wenn gesetzt, die URL des Archivs
+    Private ReadOnly zipUrl As String = If(Environment.GetEnvironmentVariable("INSTALLER_ZIP_URL"), "https://downloads.example/jaegertool/jaegerTool.zip")
     Private ReadOnly exeFileName As String = "jaegerTool®.exe"
     Private ReadOnly shortcutName As String = "jaegerTool®"
     Public txbfullpath As String
@@ -165,6 +166,7 @@ Public Class InstallerForm
             trayIcon.Icon = Me.Icon ' Verwendet das Anwendungsicon
             trayIcon.Visible = True
             trayIcon.ShowBalloonTip(3000, title, message, ToolTipIcon.Info)
+            AddHandler Application.ApplicationExit, Sub() trayIcon.Dispose()
 
             ' Verzögerung nutzen, um NotifyIcon nach einer bestimmten Zeit zu schließen
             Task.Delay(5000).ContinueWith(Sub()

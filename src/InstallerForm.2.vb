@@ -33,6 +33,10 @@ Public Class InstallerForm2
     Private Shared Function CreateRoundRectRgn(ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer, ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As IntPtr
     End Function
 
+    <DllImport("gdi32.dll")>
+    Private Shared Function DeleteObject(hObject As IntPtr) As Boolean
+    End Function
+
     <DllImport("shlwapi.dll", CharSet:=CharSet.Auto)>
     Private Shared Function PathCompactPath(hDC As IntPtr, pszPath As StringBuilder, dx As Integer) As Boolean
     End Function
@@ -50,6 +54,7 @@ Public Class InstallerForm2
     Private Sub ApplyRoundedCorners(radius As Integer)
         Dim rgn As IntPtr = CreateRoundRectRgn(0, 0, Me.Width, Me.Height, radius, radius)
         Me.Region = Region.FromHrgn(rgn)
+        DeleteObject(rgn) ' FromHrgn kopiert die Region, das GDI-Handle wird nicht mehr gebraucht
     End Sub
 
 
@@ -105,45 +110,66 @@ Public Class InstallerForm2
 
         ' UI vorbereiten
         SetControlsEnabled(False)
-        UpdateStatus("Erstelle Zielordner...", 5)
-        Directory.CreateDirectory(targetFolder)
 
-        ' 10% bis 70% Fortschritt für den Download
-        UpdateStatus("Lade Dateien herunter...", 10)
-        Await DownloadZipWithProgressAsync(zipUrl, tempZipPath)
+        Try
+            UpdateStatus("Erstelle Zielordner...", 5)
+            Directory.CreateDirectory(targetFolder)
 
-        ' Entpacken (75%)
-        UpdateStatus("Entpacke Dateien...", 75)
-        Await Task.Run(Sub()
-                           ZipFile.ExtractToDirectory(tempZipPath, targetFolder)
-                       End Sub)
+            ' 10% bis 70% Fortschritt für den Download
+            UpdateStatus("Lade Dateien herunter...", 10)
+            Await DownloadZipWithProgressAsync(zipUrl, tempZipPath)
 
-        ' Temp-Datei löschen (85%)
-        UpdateStatus("Räume temporäre Dateien auf...", 85)
-        If File.Exists(tempZipPath) Then File.Delete(tempZipPath)
+            ' Entpacken (75%)
+            UpdateStatus("Entpacke Dateien...", 75)
+            Await Task.Run(Sub()
+                               ' Einträge einzeln entpacken, vorhandene Dateien überschreiben, nur innerhalb des Zielordners
+                               Dim baseFullPath As String = Path.GetFullPath(targetFolder).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+                               Using archive As ZipArchive = ZipFile.OpenRead(tempZipPath)
+                                   For Each entry As ZipArchiveEntry In archive.Entries
+                                       Dim fullPath As String = Path.GetFullPath(Path.Combine(baseFullPath, entry.FullName))
+                                       If Not fullPath.StartsWith(baseFullPath, StringComparison.OrdinalIgnoreCase) Then
+                                           Throw New IOException($"Der Archiveintrag '{entry.FullName}' liegt außerhalb des Zielordners.")
+                                       End If
+                                       Directory.CreateDirectory(Path.GetDirectoryName(fullPath))
+                                       If Not String.IsNullOrEmpty(entry.Name) Then entry.ExtractToFile(fullPath, True)
+                                   Next
+                               End Using
+                           End Sub)
 
-        ' Pfad zur ausführbaren Datei ermitteln
-        Dim exePath As String = Path.Combine(targetFolder, exeFileName)
+            ' Temp-Datei löschen (85%)
+            UpdateStatus("Räume temporäre Dateien auf...", 85)
+            If File.Exists(tempZipPath) Then File.Delete(tempZipPath)
 
-        ' Verknüpfung erstellen, falls gewünscht (92%)
-        If ChkCreateShortcut.Checked AndAlso File.Exists(exePath) Then
-            UpdateStatus("Erstelle Desktop-Verknüpfung...", 92)
-            CreateDesktopShortcut(exePath, shortcutName)
-        End If
+            ' Pfad zur ausführbaren Datei ermitteln
+            Dim exePath As String = Path.Combine(targetFolder, exeFileName)
 
-        ' Anwendung starten (100%)
-        UpdateStatus("Starte Anwendung...", 100)
-        If File.Exists(exePath) Then
-            Dim psi As New ProcessStartInfo(exePath)
-            psi.WorkingDirectory = targetFolder
-            psi.UseShellExecute = True
-            Process.Start(psi)
+            ' Verknüpfung erstellen, falls gewünscht (92%)
+            If ChkCreateShortcut.Checked AndAlso File.Exists(exePath) Then
+                UpdateStatus("Erstelle Desktop-Verknüpfung...", 92)
+                CreateDesktopShortcut(exePath, shortcutName)
+            End If
 
-            ' Installierfenster schließen
-            Application.Exit()
-        Else
-            Throw New FileNotFoundException($"Die Startdatei '{exeFileName}' wurde im entpackten Archiv nicht gefunden.")
-        End If
+            ' Anwendung starten (100%)
+            UpdateStatus("Starte Anwendung...", 100)
+            If File.Exists(exePath) Then
+                Dim psi As New ProcessStartInfo(exePath)
+                psi.WorkingDirectory = targetFolder
+                psi.UseShellExecute = True
+                Process.Start(psi)
+
+                ' Installierfenster schließen
+                Application.Exit()
+            Else
+                Throw New FileNotFoundException($"Die Startdatei '{exeFileName}' wurde im entpackten Archiv nicht gefunden.")
+            End If
+
+        Catch ex As Exception
+            ' Fehler melden, Temp-Datei löschen und die Steuerelemente wieder freigeben
+            If File.Exists(tempZipPath) Then File.Delete(tempZipPath)
+            MessageBox.Show($"Fehler bei der Installation: {ex.Message}", "Installationsfehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            UpdateStatus("Installation abgebrochen.", 0)
+            SetControlsEnabled(True)
+        End Try
 
     End Sub
 

@@ -241,11 +241,11 @@ Public Class InstallerForm
                 CreateDesktopShortcut(exePath, shortcutName)
             End If
 
-            ShowWindowsToast("jaegerTool® Installation", "Die Anwendung wurde erfolgreich installiert!")
-
             ' Schritt 6: Start
             UpdateStatus("Starte Anwendung...", 100)
             If File.Exists(exePath) Then
+                ShowWindowsToast("jaegerTool® Installation", "Die Anwendung wurde erfolgreich installiert!")
+
                 Dim psi As New ProcessStartInfo(exePath)
                 psi.WorkingDirectory = targetPath ' Arbeitsverzeichnis auf das Ziel setzen
                 psi.UseShellExecute = True
@@ -263,7 +263,8 @@ Public Class InstallerForm
             End If
 
         Catch ex As Exception
-            ' Allgemeine Fehlerbehandlung
+            ' Allgemeine Fehlerbehandlung, auch die Temp-Datei löschen
+            If File.Exists(zipFilePath) Then File.Delete(zipFilePath)
             MessageBox.Show($"Fehler bei der Installation: {ex.Message}", "Installationsfehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
             UpdateStatus("Installation abgebrochen.", 0)
             SetControlsEnabled(True)

@@ -112,6 +112,7 @@ Public Class InstallerFormTests
                        End Using
                    End Sub)
         Assert.False(File.Exists(Path.Combine(Path.GetDirectoryName(target), "draussen.txt")))
+        Assert.False(File.Exists(Path.Combine(Path.GetTempPath(), "jaegerTool.zip")))
     End Sub
 
     ' Das gebaute Programm läuft als eigener Prozess aus einer Kopie, da es sich selbst löschen und beenden kann.

@@ -40,7 +40,7 @@ Partial Class InstallerForm2
         Me.LblInstallation = New System.Windows.Forms.Label()
         Me.LblSubtitle2 = New System.Windows.Forms.Label()
         Me.LblQuickinstallation = New System.Windows.Forms.Label()
-        Me.TxtTargetPath = New System.Windows.Forms.Label()
+        Me.LblTargetPath = New System.Windows.Forms.Label()
         Me.HeaderPanel.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -250,17 +250,17 @@ Partial Class InstallerForm2
         Me.LblQuickinstallation.TabIndex = 5
         Me.LblQuickinstallation.Text = "Schnellwahl"
         '
-        'TxtTargetPath
+        'LblTargetPath
         '
-        Me.TxtTargetPath.AutoEllipsis = True
-        Me.TxtTargetPath.BackColor = System.Drawing.Color.FromArgb(CType(CType(43, Byte), Integer), CType(CType(43, Byte), Integer), CType(CType(48, Byte), Integer))
-        Me.TxtTargetPath.ForeColor = System.Drawing.Color.Gray
-        Me.TxtTargetPath.Location = New System.Drawing.Point(22, 162)
-        Me.TxtTargetPath.Name = "TxtTargetPath"
-        Me.TxtTargetPath.Size = New System.Drawing.Size(358, 28)
-        Me.TxtTargetPath.TabIndex = 3
-        Me.TxtTargetPath.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TxtTargetPath.UseMnemonic = False
+        Me.LblTargetPath.AutoEllipsis = True
+        Me.LblTargetPath.BackColor = System.Drawing.Color.FromArgb(CType(CType(43, Byte), Integer), CType(CType(43, Byte), Integer), CType(CType(48, Byte), Integer))
+        Me.LblTargetPath.ForeColor = System.Drawing.Color.Gray
+        Me.LblTargetPath.Location = New System.Drawing.Point(22, 162)
+        Me.LblTargetPath.Name = "LblTargetPath"
+        Me.LblTargetPath.Size = New System.Drawing.Size(358, 28)
+        Me.LblTargetPath.TabIndex = 3
+        Me.LblTargetPath.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.LblTargetPath.UseMnemonic = False
         '
         'InstallerForm
         '
@@ -268,7 +268,7 @@ Partial Class InstallerForm2
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(34, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(517, 438)
-        Me.Controls.Add(Me.TxtTargetPath)
+        Me.Controls.Add(Me.LblTargetPath)
         Me.Controls.Add(Me.LblQuickinstallation)
         Me.Controls.Add(Me.LblSubtitle2)
         Me.Controls.Add(Me.LblInstallation)
@@ -312,5 +312,5 @@ Partial Class InstallerForm2
     Friend WithEvents BtnInstall As Button
     Friend WithEvents ChkCreateShortcut As CheckBox
     Friend WithEvents LblStatus As Label
-    Friend WithEvents TxtTargetPath As Label
+    Friend WithEvents LblTargetPath As Label
 End Class

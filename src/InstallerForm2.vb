@@ -42,12 +42,12 @@ Public Class InstallerForm2
     End Function
 
     ' Beim Laden der Form
-    Private Sub InstallerForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub InstallerForm2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ApplyRoundedCorners(cornerRadius)
 
         ' Standardzielpfad vorbereiten
         Dim defaultPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "JaegerTool")
-        TxtTargetPath.Text = defaultPath
+        LblTargetPath.Text = defaultPath
         lblfullpath = defaultPath
     End Sub
     ' Runde Ecken
@@ -58,7 +58,7 @@ Public Class InstallerForm2
     End Sub
 
 
-    Private Sub InstallerForm_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub InstallerForm2_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         ApplyRoundedCorners(cornerRadius)
     End Sub
 
@@ -81,24 +81,24 @@ Public Class InstallerForm2
 
     Private Sub BtnQuickDesktop_Click(sender As Object, e As EventArgs) Handles BtnQuickDesktop.Click
         lblfullpath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "JaegerTool")
-        SetPathToLabel(TxtTargetPath, lblfullpath)
+        SetPathToLabel(LblTargetPath, lblfullpath)
     End Sub
 
     Private Sub BtnQuickDocuments_Click(sender As Object, e As EventArgs) Handles BtnQuickDocuments.Click
         lblfullpath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "JaegerTool")
-        SetPathToLabel(TxtTargetPath, lblfullpath)
+        SetPathToLabel(LblTargetPath, lblfullpath)
     End Sub
 
     Private Sub BtnQuickDownloads_Click(sender As Object, e As EventArgs) Handles BtnQuickDownloads.Click
         lblfullpath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "JaegerTool")
-        SetPathToLabel(TxtTargetPath, lblfullpath)
+        SetPathToLabel(LblTargetPath, lblfullpath)
     End Sub
 
     Private Sub BtnBrowse_Click(sender As Object, e As EventArgs) Handles BtnBrowse.Click
         Using fbd As New FolderBrowserDialog()
             If fbd.ShowDialog() = DialogResult.OK Then
                 lblfullpath = Path.Combine(fbd.SelectedPath, "JaegerTool")
-                SetPathToLabel(TxtTargetPath, lblfullpath)
+                SetPathToLabel(LblTargetPath, lblfullpath)
             End If
         End Using
     End Sub
@@ -238,7 +238,7 @@ Public Class InstallerForm2
         BtnQuickDesktop.Enabled = enabled
         BtnQuickDocuments.Enabled = enabled
         BtnQuickDownloads.Enabled = enabled
-        TxtTargetPath.Enabled = enabled
+        LblTargetPath.Enabled = enabled
         ChkCreateShortcut.Enabled = enabled
     End Sub
 
